@@ -10,6 +10,7 @@ Imports System.Web.UI.WebControls
 Namespace ASP
 Public Class emr_docinvestigationfav_aspx
     Inherits Global.EMR_DocInvestigationFav
+    Implements System.Web.SessionState.IRequiresSessionState
 
     Private Shared __initialized As Boolean
     Private Shared __stringResource As Object
