@@ -38,7 +38,7 @@ Namespace Cylaza.Sysatro.CAS.Domain
         ' The procedures of a type (ALL for every type) whose description (or secondary description, when ShowSecDesc is Y) holds the text,
         ' in a procedure group when one is given, favourites first; the page doubles the quotes of the text, which is undone here.
         Private Function LoadProcedure(ByVal OwnerType As String, ByVal OwnerCode As String, ByVal TypeFilter As String, ByVal SearchText As String, ByVal FavouriteOnly As Boolean, ByVal ConsultType As String, ByVal ShowSecDesc As String, ByVal ProGroup As String) As DataTable
-            Return GetDataTable("SELECT row_number() OVER (ORDER BY f.pd_code IS NULL, f.dr_rank, p.pdc_desc) AS slno, p.pd_code, p.pdc_desc, p.pdc_cptdesc," &
+            Return GetDataTable("SELECT row_number() OVER (ORDER BY f.pd_code IS NULL, NULLIF(f.dr_rank, 0) NULLS LAST, p.pdc_desc) AS slno, p.pd_code, p.pdc_desc, p.pdc_cptdesc," &
                                 " COALESCE(f.dpc_favname, '') AS dpc_favname, COALESCE(f.clinicalproccode, p.clinicalproccode) AS clinicalproccode," &
                                 " COALESCE(f.dr_rank, 0) AS dr_rank, CASE WHEN f.pd_code IS NULL THEN 'N' ELSE 'Y' END AS favourite, COALESCE(f.defaultval, 'N') AS defaultval" &
                                 " FROM procedure p LEFT JOIN investigation_favourite f ON f.pd_code = p.pd_code AND f.owner_type = @otype AND f.owner_code = @owner AND f.consult_type = @ctype" &
