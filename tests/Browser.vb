@@ -47,7 +47,7 @@ Public Class Browser
             Dim a = Attributes(m.Value)
             Dim sType = If(a.ContainsKey("type"), a("type"), "text")
             If a.ContainsKey("name") AndAlso sType <> "button" AndAlso (Not {"checkbox", "radio"}.Contains(sType) OrElse a.ContainsKey("checked")) Then
-                aFields(a("name")) = If(a.ContainsKey("value"), a("value"), If(sType = "text" OrElse sType = "hidden", "", "on"))
+                aFields(a("name")) = If(a.ContainsKey("value"), a("value"), If(sType = "checkbox" OrElse sType = "radio", "on", ""))
             End If
         Next
         For Each m As Match In Regex.Matches(Html, "<select name=""([^""]+)""[^>]*>(.*?)</select>", RegexOptions.Singleline)
@@ -67,7 +67,7 @@ Public Class Browser
     Private Function RowText(ByVal Prefix As String, ByVal aFields As Dictionary(Of String, String)) As String
         Dim sName = Regex.Match(Html, Regex.Escape(Prefix.Replace("$", "_")) & "lblProcedure_\d+"">([^<]*)<").Groups(1).Value
         Return WebUtility.HtmlDecode(sName) & "|" & aFields(Prefix & "txtProcNickName") & "|" & aFields(Prefix & "ddlProcedureType") & "|" &
-               If(aFields.ContainsKey(Prefix & "txtSortOrder"), aFields(Prefix & "txtSortOrder"), "") & "|" & If(aFields.ContainsKey(Prefix & "chkMark"), "Y", "N")
+               aFields(Prefix & "txtSortOrder") & "|" & If(aFields.ContainsKey(Prefix & "chkMark"), "Y", "N")
     End Function
 
     ' The name prefix of the grid row that shows the procedure, for the fields of that row.
