@@ -29,7 +29,9 @@ Partial Class EMR_DocInvestigationFav
                 aCri = New Criteria
                 aCri.Add("DoCode", "=", Session("DoCode"), "")
                 aDocDto = aDocBll.Retrieve(aCri).ElementAtOrDefault(0)
-                txtDoctor.Value = StrConv(aDocDto.DocName, VbStrConv.ProperCase)
+                If aDocDto IsNot Nothing Then
+                    txtDoctor.Value = StrConv(aDocDto.DocName, VbStrConv.ProperCase)
+                End If
 
                 grdProcedure.DataSource = dtb
                 grdProcedure.DataBind()
@@ -236,6 +238,8 @@ Partial Class EMR_DocInvestigationFav
             End If
             If txttoDate.Value.Trim.Length > 0 Then
                 aGenFun.ConvertToDate(txttoDate.Value, todate, "dd/MM/yyyy")
+            Else
+                todate = Date.Today
             End If
 
             If fromdate > todate Then
@@ -302,6 +306,8 @@ Partial Class EMR_DocInvestigationFav
             End If
             If tdate.Value.Trim.Length > 0 Then
                 aGenFun.ConvertToDate(tdate.Value, aCriteria.ToDate, "dd/MM/yyyy")
+            Else
+                aCriteria.ToDate = Date.Today
             End If
             aCriteria.ConsultType = rbtnConsultType.SelectedValue
 
@@ -374,6 +380,8 @@ Partial Class EMR_DocInvestigationFav
             End If
             If Not String.IsNullOrEmpty(paramData("todate").Trim) Then
                 aGenFun.ConvertToDate(paramData("todate").Trim, todate, "dd/MM/yyyy")
+            Else
+                todate = Date.Today
             End If
 
             clinic = paramData("clinic")

@@ -15,6 +15,8 @@ Public Class PageJobTests
         Assert.Equal("John Smith", b.Fields()("txtDoctor"))
         Assert.Equal("D001", b.Fields()("hidDoctor"))
         Assert.Empty(b.Rows())
+
+        Assert.Equal("", Browser.SignIn("").Fields()("txtDoctor"))
     End Sub
 
     <Fact>

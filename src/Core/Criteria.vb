@@ -7,7 +7,7 @@ Namespace Cylaza.Sysatro.CAS.Core
             aConditions.Add(New Object() {Field, [Operator], Value, Conjunction})
         End Sub
 
-        ' The WHERE clause of the conditions, their values bound to the command as parameters.
+        ' The WHERE clause of the conditions, their values bound to the command as parameters (Nothing as NULL).
         Public Function BuildWhere(ByVal aCmd As IDbCommand) As String
             Dim sWhere As String = ""
 
@@ -15,7 +15,7 @@ Namespace Cylaza.Sysatro.CAS.Core
                 Dim aParam As IDbDataParameter = aCmd.CreateParameter()
 
                 aParam.ParameterName = "c" & i
-                aParam.Value = aConditions(i)(2)
+                aParam.Value = If(aConditions(i)(2), DBNull.Value)
                 aCmd.Parameters.Add(aParam)
                 sWhere &= " " & aConditions(i)(3) & " " & aConditions(i)(0) & " " & aConditions(i)(1) & " @c" & i
             Next
