@@ -326,7 +326,6 @@ Partial Class EMR_DocInvestigationFav
     End Function
 
     Protected Sub btnbillmapping_ServerClick(sender As Object, e As EventArgs) Handles btnbillmapping.ServerClick
-        Dim aGenFun As New GenFunction
         lblmedifavcount.InnerText = "0"
         lblopcount.InnerText = "0"
         lblipcount.InnerText = "0"
@@ -343,7 +342,6 @@ Partial Class EMR_DocInvestigationFav
     Private Sub LoadHospital()
         Dim aHospbll As New HospitalBLL
         Dim dtb As New Data.DataTable
-        Dim condition As String = ""
         Try
             dtb = aHospbll.GetMultiHospital(Session("UserCode"), "")
             If dtb.Rows.Count > 0 Then
@@ -366,15 +364,12 @@ Partial Class EMR_DocInvestigationFav
         Dim Result As New Dictionary(Of String, String)
         Dim aGenFun As New GenFunction
         Dim clinic As String = ""
-        Dim ipno As String = ""
         Dim fromdate As Date
-        Dim LdoctorCode As String = ""
         Dim todate As Date
         Dim UserCode As String = ""
         Dim chkbox As Boolean = False
 
         Try
-            ipno = paramData("fromdate")
             If Not String.IsNullOrEmpty(paramData("fromdate").Trim) Then
                 aGenFun.ConvertToDate(paramData("fromdate").Trim, fromdate, "dd/MM/yyyy")
             End If
