@@ -23,7 +23,7 @@ Partial Class EMR_DocInvestigationFav
                 hidDoctor.Value = Session("DoCode")
 
                 Dim aDocBll As New DoctorBLL
-                Dim aDocDto As New DoctorDto
+                Dim aDocDto As DoctorDto
                 Dim aCri As Criteria
 
                 aCri = New Criteria
@@ -172,7 +172,6 @@ Partial Class EMR_DocInvestigationFav
             With grdProcedure
                 For i As Integer = 0 To grdProcedure.Rows.Count - 1
                     aFavouriteDto = New InverstigationFavouriteDTO
-                    aChk = New HtmlInputCheckBox
                     aChk = CType(.Rows(i).FindControl("chkMark"), HtmlInputCheckBox)
 
                     aFavouriteDto.Favourite = aChk.Checked
@@ -181,7 +180,7 @@ Partial Class EMR_DocInvestigationFav
                     aFavouriteDto.ClinicalProCode = CType(.Rows(i).FindControl("ddlProcedureType"), DropDownList).SelectedValue.Trim
                     aFavouriteDto.NickName = CType(.Rows(i).FindControl("txtProcNickName"), HtmlInputControl).Value.Trim
                     If CType(.Rows(i).FindControl("txtSortOrder"), HtmlInputControl).Value.Trim <> "" Then
-                        aFavouriteDto.SortOrder = Val((CType(.Rows(i).FindControl("txtSortOrder"), HtmlInputControl).Value.Trim))
+                        aFavouriteDto.SortOrder = Val(CType(.Rows(i).FindControl("txtSortOrder"), HtmlInputControl).Value.Trim)
                     End If
 
                     aDefaultChk = CType(.Rows(i).FindControl("chkDefault"), HtmlInputCheckBox)
