@@ -9,9 +9,9 @@ Partial Class EMR_DocInvestigationFav
     Inherits System.Web.UI.Page
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        Dim aGenerFun As New GenFunction
+        Dim aGenFun As New GenFunction
 
-        aGenerFun.CheckSession()
+        aGenFun.CheckSession()
 
         RunScript("ShowSecDescription();", False)
         RunScript("Selection();", False)
@@ -65,13 +65,13 @@ Partial Class EMR_DocInvestigationFav
         Else
             txtProcedure.Value = ""
 
-            loadDiagnosis(True)
+            loadProcedure(True)
         End If
 
     End Sub
 
-    Private Function loadDiagnosis(ByVal bFavourite As Boolean) As Boolean
-        Dim aDiagBll As New InvestigationBLL
+    Private Function loadProcedure(ByVal bFavourite As Boolean) As Boolean
+        Dim aInvBll As New InvestigationBLL
         Dim dtb As New DataTable
 
         hidFav.Value = bFavourite
@@ -79,9 +79,9 @@ Partial Class EMR_DocInvestigationFav
         Try
             If hidDoctor.Value <> "" Then
                 If hidtype.Value.Trim = "Doctor" Then
-                    dtb = aDiagBll.LoadProcedureForFavourite(hidDoctor.Value, radioFilter.SelectedItem.Value, txtProcedure.Value.Replace("'", "''"), bFavourite, rbtnConsultType.SelectedValue, hdnShowSecDesc.Value, hdnProGroup.Value)
+                    dtb = aInvBll.LoadProcedureForFavourite(hidDoctor.Value, radioFilter.SelectedItem.Value, txtProcedure.Value.Replace("'", "''"), bFavourite, rbtnConsultType.SelectedValue, hdnShowSecDesc.Value, hdnProGroup.Value)
                 ElseIf hidtype.Value.Trim = "Department" Then
-                    dtb = aDiagBll.GetProcedureforDeptFavourite(hidDoctor.Value, radioFilter.SelectedItem.Value, txtProcedure.Value.Replace("'", "''"), bFavourite, rbtnConsultType.SelectedValue, hdnShowSecDesc.Value, hdnProGroup.Value)
+                    dtb = aInvBll.GetProcedureforDeptFavourite(hidDoctor.Value, radioFilter.SelectedItem.Value, txtProcedure.Value.Replace("'", "''"), bFavourite, rbtnConsultType.SelectedValue, hdnShowSecDesc.Value, hdnProGroup.Value)
                 End If
                 If dtb.Rows.Count > 0 Then
                     If Val(hidHeight.Value) > 1 Then
@@ -121,7 +121,7 @@ Partial Class EMR_DocInvestigationFav
                 RunScript("ShowError('Warning','Please select a valid department');", False)
             End If
         Else
-            loadDiagnosis(False)
+            loadProcedure(False)
         End If
 
     End Sub
@@ -129,7 +129,7 @@ Partial Class EMR_DocInvestigationFav
     Protected Sub grdProcedure_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs) Handles grdProcedure.PageIndexChanging
         If SaveFavourite() = True Then
             grdProcedure.PageIndex = e.NewPageIndex
-            loadDiagnosis(hidFav.Value)
+            loadProcedure(hidFav.Value)
         End If
     End Sub
 
@@ -150,7 +150,7 @@ Partial Class EMR_DocInvestigationFav
                     RunScript("ShowSuccess();", False)
                     txtProcedure.Value = ""
 
-                    loadDiagnosis(False)
+                    loadProcedure(False)
                 Else
                     RunScript("ShowError('Error','Items Cannot be Saved.');", False)
                 End If
@@ -164,7 +164,7 @@ Partial Class EMR_DocInvestigationFav
         Try
             Dim aDoctorFavList As New List(Of InverstigationFavouriteDTO)
             Dim aFavouriteDto As InverstigationFavouriteDTO
-            Dim aDiagBll As New InvestigationBLL
+            Dim aInvBll As New InvestigationBLL
             Dim aDefaultChk As HtmlInputCheckBox
             Dim aChk As HtmlInputCheckBox
 
@@ -192,9 +192,9 @@ Partial Class EMR_DocInvestigationFav
             End With
 
             If hidtype.Value.Trim = "Doctor" Then
-                aDiagBll.SaveFavourite(aDoctorFavList, rbtnConsultType.SelectedValue)
+                aInvBll.SaveFavourite(aDoctorFavList, rbtnConsultType.SelectedValue)
             ElseIf hidtype.Value.Trim = "Department" Then
-                aDiagBll.SaveDepartFavourite(aDoctorFavList, rbtnConsultType.SelectedValue)
+                aInvBll.SaveDepartFavourite(aDoctorFavList, rbtnConsultType.SelectedValue)
             End If
 
             Return True
@@ -221,7 +221,7 @@ Partial Class EMR_DocInvestigationFav
     End Sub
 
     Protected Sub btnshowfavlst_ServerClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnshowfavlst.ServerClick
-        Dim aDiagBll As New InvestigationBLL
+        Dim aInvBll As New InvestigationBLL
         Dim aGenFun As New GenFunction
         Dim dtb As New DataTable
         Dim fromdate, todate As Date
@@ -247,7 +247,7 @@ Partial Class EMR_DocInvestigationFav
                 txttoDate.Value = Date.Now.ToString("dd/MM/yyyy")
                 txtfromDate.Value = Date.Now.ToString("dd/MM/yyyy")
             Else
-                dtb = aDiagBll.GetBilledProceFavList(fromdate, todate, hidDoctor.Value, chkincludemedfav.Checked, DdlHospital.SelectedValue, "")
+                dtb = aInvBll.GetBilledProceFavList(fromdate, todate, hidDoctor.Value, chkincludemedfav.Checked, DdlHospital.SelectedValue, "")
                 If dtb.Rows.Count > 0 Then
                     If Not (IsDBNull(dtb.Rows(0).Item("BILLEDCOUNT"))) Then
                         lblmedifavcount.InnerText = dtb.Rows(0).Item("BILLEDCOUNT")
@@ -295,7 +295,7 @@ Partial Class EMR_DocInvestigationFav
 
     Function BilledProcFavSave() As Boolean
         Try
-            Dim ainvBLL As New InvestigationBLL
+            Dim aInvBll As New InvestigationBLL
             Dim aGenFun As New GenFunction
             Dim aCriteria As New InvestigationDto
             aCriteria.DoctorCode = hidDoctor.Value
@@ -311,7 +311,7 @@ Partial Class EMR_DocInvestigationFav
             aCriteria.ConsultType = rbtnConsultType.SelectedValue
 
             aCriteria.MultiHospitalCode = Session("HoCode").ToString.Trim
-            ainvBLL.SaveBillWiseProceFav(aCriteria)
+            aInvBll.SaveBillWiseProceFav(aCriteria)
             Return True
         Catch ex As Exception
             Dim aGenFun As New GenFunction
@@ -359,13 +359,13 @@ Partial Class EMR_DocInvestigationFav
     <WebMethod()>
     Public Shared Function GetCount(ByVal paramData As Dictionary(Of String, String)) As Dictionary(Of String, String)
         Dim dtb As New DataTable
-        Dim aDiagBll As New InvestigationBLL
+        Dim aInvBll As New InvestigationBLL
         Dim Result As New Dictionary(Of String, String)
         Dim aGenFun As New GenFunction
         Dim clinic As String = ""
         Dim fromdate As Date
         Dim todate As Date
-        Dim UserCode As String = ""
+        Dim doctorCode As String = ""
         Dim chkbox As Boolean = False
 
         Try
@@ -379,10 +379,10 @@ Partial Class EMR_DocInvestigationFav
             End If
 
             clinic = paramData("clinic")
-            UserCode = paramData("usercode")
+            doctorCode = paramData("usercode")
             chkbox = paramData("chkbox")
 
-            dtb = aDiagBll.GetBilledProceFavList(fromdate, todate, UserCode, chkbox, clinic, "")
+            dtb = aInvBll.GetBilledProceFavList(fromdate, todate, doctorCode, chkbox, clinic, "")
 
 
             If dtb.Rows.Count > 0 Then
